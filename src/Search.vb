@@ -1,0 +1,132 @@
+Public Class search
+    Public objType As Object
+    Public StopSearch As Boolean
+    Public AnyChecked As Boolean
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        StopSearch = True
+        Me.Close()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Searchlst.Items.Clear()
+        StopSearch = False
+        SearchDrive(Dirtxt.Text)
+        Bar1.Enabled = True
+    End Sub
+    Sub SearchDrive(ByVal Path As String)
+        Dim Directories() As IO.DirectoryInfo
+        Dim Files() As IO.FileInfo
+        Dim Dirs As IO.DirectoryInfo
+        Dim SearchFile As IO.FileInfo
+        Dim lvitem As ListViewItem
+        Dim tmp As Integer
+        ' Any exception, such as access denied, drops the rest of this folder only. The caller's
+        ' loop goes on with its next sibling.
+        Try
+            Dim Searchfolder As IO.DirectoryInfo = New IO.DirectoryInfo(Path)
+            Directories = Searchfolder.GetDirectories()
+            Files = Searchfolder.GetFiles()
+
+            ' Loop through each Directory
+            For Each Dirs In Directories
+
+                If StopSearch Then Exit Sub
+                ' Both sides are lowercased, so matching ignores case. An empty search text makes
+                ' InStr return 1, so every entry is listed.
+                tmp = InStr(1, LCase(Dirs.FullName), LCase(Filetxt.Text), objType)
+                If tmp Then
+                    lvitem = Searchlst.Items.Add(Dirs.FullName)
+                    lvitem.Checked = True
+                End If
+                ' The search is depth-first. Subfolders are searched before this folder's own
+                ' files are listed.
+                SearchDrive(Dirs.FullName)
+
+            Next
+
+            For Each SearchFile In Files
+                If StopSearch Then Exit Sub
+                tmp = InStr(1, LCase(SearchFile.FullName), LCase(Filetxt.Text), objType)
+                If tmp Then
+                    lvitem = Searchlst.Items.Add(SearchFile.FullName)
+                    lvitem.Checked = True
+                End If
+                ' This lets Stop and Back clicks run while the search is working. Only the file
+                ' loop yields.
+                Application.DoEvents()
+            Next
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub search_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        StopSearch = False
+        Bar1.Enabled = False
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        StopSearch = True
+    End Sub
+
+
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+        Browser.ShowDialog()
+        Dirtxt.Text = Browser.SelectedPath
+    End Sub
+
+    Private Sub DeleteFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteFilesToolStripMenuItem.Click
+        Dim itemPath, dotPos, hm As Object
+        AnyChecked = False
+        With Searchlst
+            .BeginUpdate()
+            Dim li As ListViewItem
+            For Each li In .CheckedItems
+                If li.Checked Then AnyChecked = True
+            Next
+            .EndUpdate()
+        End With
+        If AnyChecked Then
+            With Searchlst
+                .BeginUpdate()
+                Dim li As ListViewItem
+                For Each li In .CheckedItems
+                    If li.Checked Then
+                        itemPath = li.Text
+                        dotPos = InStr(itemPath, ".")
+                        ' An entry counts as a file when a dot follows its first character and no
+                        ' "\" comes after that dot. For example, "C:\a\b.txt" gives 7, leaving
+                        ' "txt".
+                        If dotPos > 1 Then
+                            hm = itemPath.remove(0, dotPos)
+                            Dim tmp As Object
+                            tmp = InStr(hm, "\")
+                            If tmp = 0 Then
+                                MsgBox("f")
+                                IO.File.Delete(itemPath)
+                            End If
+                        End If
+                    End If
+                Next
+                ' Folders are deleted after files, and only entries with no dot at all.
+                ' Directory.Delete here needs the folder to be empty.
+                For Each li In .CheckedItems
+                    If li.Checked Then
+                        itemPath = li.Text
+                        dotPos = InStr(itemPath, ".")
+                        If dotPos < 1 Then
+                            MsgBox(itemPath)
+                            IO.Directory.Delete(itemPath)
+                        End If
+
+                    End If
+                Next
+
+                .EndUpdate()
+            End With
+
+        End If
+    End Sub
+End Class
