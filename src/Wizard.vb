@@ -129,10 +129,9 @@ Public Class wizard
 
             Dim windowsDir As String
             windowsDir = System.Environment.SystemDirectory
-            ' Keeps only the first three characters of the system directory, so
-            ' "C:\Windows\system32" becomes "C:\". The file scan then starts at the root of the
-            ' system drive.
-            windowsDir = windowsDir.Remove(3, Len(windowsDir) - 3)
+            ' Keeps only the root of the system directory, so "C:\Windows\system32" becomes "C:\",
+            ' and Mono's empty one "/". The file scan then starts at the root of the system drive.
+            windowsDir = Path.GetPathRoot(windowsDir & Path.DirectorySeparatorChar)
             SearchDrive(windowsDir)
 
             PBar2.Visible = False
