@@ -77,6 +77,26 @@ Public Class search
         Dirtxt.Text = Browser.SelectedPath
     End Sub
 
+    Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
+        CheckAll(True)
+    End Sub
+
+    Private Sub UnselectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnselectAllToolStripMenuItem.Click
+        CheckAll(False)
+    End Sub
+
+    Private Sub CheckAll(ByVal Checked As Boolean)
+        Dim Itm As ListViewItem
+
+        With Searchlst
+            .BeginUpdate()
+            For Each Itm In .Items
+                Itm.Checked = Checked
+            Next
+            .EndUpdate()
+        End With
+    End Sub
+
     Private Sub DeleteFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteFilesToolStripMenuItem.Click
         Dim itemPath, dotPos, hm As Object
         AnyChecked = False
