@@ -496,11 +496,23 @@ Partial Public Class frmMain
         ShowHidePanel()
     End Sub
     Private Sub lbHelpLink_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lbHelpLink.LinkClicked
-        System.Diagnostics.Process.Start(Me.lbHelpLink.Text)
+        OpenAddress(Me.lbHelpLink.Text)
     End Sub
 
     Private Sub lbUpdateInfo_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lbUpdateInfo.LinkClicked
-        System.Diagnostics.Process.Start(Me.lbUpdateInfo.Text)
+        OpenAddress(Me.lbUpdateInfo.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Windows opens an address through its shell. Mono on Linux does not hand an address on to
+    ''' the desktop's opener, so xdg-open is run for it there.
+    ''' </summary>
+    Private Shared Sub OpenAddress(ByVal Address As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & Address & """")
+        Else
+            System.Diagnostics.Process.Start(Address)
+        End If
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles AboutToolStripMenuItem.Click
