@@ -19,12 +19,22 @@ Public MustInherit Class FormTest
         If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
         Directory.CreateDirectory(Folder)
         ' Each test starts from the saved view of large icons with the info panel shown.
-        Using Key As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\Cleanse")
-            Key.SetValue("ViewType", "Large")
-            Key.SetValue("ShowPanel", "1")
-        End Using
+        SaveView("Large", "1")
         Ticker.Start()
     End Sub
+
+    Protected Shared Sub SaveView(ByVal ViewType As String, ByVal ShowPanel As String)
+        Using Key As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\Cleanse")
+            Key.SetValue("ViewType", ViewType)
+            Key.SetValue("ShowPanel", ShowPanel)
+        End Using
+    End Sub
+
+    Protected Shared Function SavedView(ByVal Name As String) As String
+        Using Key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Cleanse")
+            Return CStr(Key.GetValue(Name))
+        End Using
+    End Function
 
     Friend ReadOnly Property Forms As Cleanse.My.MyProject.MyForms
         Get

@@ -111,4 +111,95 @@ Public Class MainWindowTests
         Assert.True(Form.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub ViewAndPanelAreSavedOnCloseAndRestoredAtTheNextStart()
+        OpenMain()
+        Main.DetailsToolStripMenuItem1.PerformClick()
+        Assert.Equal(View.Details, Main.lvwPathFiles.View)
+        Main.ShowSidePanelToolStripMenuItem.PerformClick()
+        Assert.True(Main.SplitContainer1.Panel2Collapsed)
+        Main.ShowSidePanelToolStripMenuItem1.PerformClick()
+        Assert.False(Main.SplitContainer1.Panel2Collapsed)
+        Main.ShowSidePanelToolStripMenuItem1.PerformClick()
+        Main.Close()
+        Assert.Equal("Detailed", SavedView("ViewType"))
+        Assert.Equal("0", SavedView("ShowPanel"))
+
+        OpenMain()
+        Assert.Equal(View.Details, Main.lvwPathFiles.View)
+        Assert.True(Main.SplitContainer1.Panel2Collapsed)
+        Main.LargeIconsToolStripMenuItem.PerformClick()
+        Assert.Equal(View.LargeIcon, Main.lvwPathFiles.View)
+        Main.ShowSidePanelToolStripMenuItem.PerformClick()
+        Main.Close()
+        Assert.Equal("Large", SavedView("ViewType"))
+        Assert.Equal("1", SavedView("ShowPanel"))
+
+        ' Anything but "Detailed" gives large icons, and anything but "1" hides the panel.
+        SaveView("details", "yes")
+        OpenMain()
+        Assert.Equal(View.LargeIcon, Main.lvwPathFiles.View)
+        Assert.True(Main.SplitContainer1.Panel2Collapsed)
+    End Sub
+
+    <Fact>
+    Public Sub RefreshFromTheToolbarAndTheListsMenuListsProgramsAddedSinceTheStartOnce()
+        Seed(Registry.CurrentUser, Uninstall & "ZqFirst", "DisplayName", "Zq First", "UninstallString", "/bin/true")
+        OpenMain()
+
+        Seed(Registry.LocalMachine, Uninstall & "ZqSecond", "DisplayName", "Zq Second", "UninstallString", "/bin/true")
+        Main.ToolStripButton3.PerformClick()
+        Seed(Registry.CurrentUser, Uninstall & "ZqThird", "DisplayName", "Zq Third", "UninstallString", "/bin/true")
+        Main.RefreshViewToolStripMenuItem.PerformClick()
+
+        For Each Name As String In New String() {"Zq First", "Zq Second", "Zq Third"}
+            Assert.Single(ListedNames(), Name)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DeleteEntryRemovesTheKeyAfterYesAndKeepsItAfterNo()
+        Seed(Registry.LocalMachine, Uninstall & "ZqDelete", "DisplayName", "Zq Delete", "UninstallString", "/bin/true")
+        Seed(Registry.LocalMachine, Uninstall & "ZqKeep", "DisplayName", "Zq Keep", "UninstallString", "/bin/true")
+        OpenMain()
+
+        ClickProgram("Zq Delete")
+        Answers.Enqueue(DialogResult.Yes)
+        Main.ToolStripButton4.PerformClick()
+        ClickProgram("Zq Keep")
+        Answers.Enqueue(DialogResult.No)
+        Main.ToolStripMenuItem2.PerformClick()
+
+        Assert.Equal(2, Messages.Count)
+        Assert.EndsWith("will be removed from the registry  are you sure ?", Messages(0))
+        Assert.False(KeyExists(Registry.LocalMachine, Uninstall & "ZqDelete"))
+        Assert.DoesNotContain("Zq Delete", ListedNames())
+        Assert.True(KeyExists(Registry.LocalMachine, Uninstall & "ZqKeep"))
+        Assert.Contains("Zq Keep", ListedNames())
+        ' Unregistered, each Delete control disables itself after one use.
+        Assert.False(Main.ToolStripButton4.Enabled Or Main.ToolStripMenuItem2.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub EveryUninstallControlOpensTheWizardForTheSelectedProgramAndDisablesItselfUnregistered()
+        Seed(Registry.CurrentUser, Uninstall & "ZqWizard", "DisplayName", "Zq Wizard", "UninstallString", "/bin/true")
+        OpenMain()
+        Dim Uses As Action() = {
+            Sub() Main.ToolStripButton2.PerformClick(),
+            Sub() Main.Button1.PerformClick(),
+            Sub() Main.UninstallToolStripMenuItem.PerformClick(),
+            Sub() Mouse(Main.lvwPathFiles, "OnMouseDoubleClick", 1, 1)}
+
+        For Each Use As Action In Uses
+            ClickProgram("Zq Wizard")
+            Use()
+            Assert.True(Forms.wizard.Visible)
+            Assert.False(Main.Visible)
+            Assert.Equal("Uninstalling Zq Wizard", Forms.wizard.Label6.Text)
+            Forms.wizard.cmdCancel.PerformClick()
+            Assert.True(Main.Visible)
+        Next
+        Assert.False(Main.ToolStripButton2.Enabled Or Main.Button1.Enabled Or Main.UninstallToolStripMenuItem.Enabled)
+    End Sub
+
 End Class
