@@ -11,7 +11,7 @@ Public MustInherit Class FormTest
     Protected ReadOnly Messages As New List(Of String)
     Protected OnTick As Action
     Protected ReadOnly Folder As String
-    Private ReadOnly Seeded As New List(Of String)
+    Private ReadOnly Seeded As New List(Of Tuple(Of RegistryKey, String))
     Private WithEvents Ticker As New Timer With {.Interval = 100}
 
     Protected Sub New()
@@ -50,7 +50,7 @@ Public MustInherit Class FormTest
 
     ''' <summary>Writes a key of name/value pairs under HKLM or HKCU, deleted after the test.</summary>
     Protected Sub Seed(ByVal Hive As RegistryKey, ByVal KeyPath As String, ByVal ParamArray Values() As String)
-        Seeded.Add(Hive.Name & "\" & KeyPath)
+        Seeded.Add(Tuple.Create(Hive, KeyPath))
         Using Key As RegistryKey = Hive.CreateSubKey(KeyPath)
             For I As Integer = 0 To Values.Length - 2 Step 2
                 Key.SetValue(Values(I), Values(I + 1))
@@ -131,9 +131,8 @@ Public MustInherit Class FormTest
         For Each Open As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
             Open.Close()
         Next
-        For Each KeyName As String In Seeded
-            Dim Hive As RegistryKey = If(KeyName.StartsWith(Registry.LocalMachine.Name), Registry.LocalMachine, Registry.CurrentUser)
-            Hive.DeleteSubKeyTree(KeyName.Substring(Hive.Name.Length + 1), False)
+        For Each Key As Tuple(Of RegistryKey, String) In Seeded
+            Key.Item1.DeleteSubKeyTree(Key.Item2, False)
         Next
         Directory.Delete(Folder, True)
     End Sub

@@ -21,6 +21,14 @@ Public Class WizardTests
         Wizard.SearchDrive(Folder)
     End Sub
 
+    ''' <summary>Writes HKLM\Software\ZqVendor with the named subkeys.</summary>
+    Private Sub SeedVendor(ByVal ParamArray Names() As String)
+        Seed(Registry.LocalMachine, "Software\ZqVendor")
+        For Each Name As String In Names
+            Seed(Registry.LocalMachine, "Software\ZqVendor\" & Name)
+        Next
+    End Sub
+
     Private Shared Function Listed(ByVal List As ListView, ByVal Column As Integer) As String()
         Return List.Items.Cast(Of ListViewItem).Select(Function(I) I.SubItems(Column).Text).Distinct().OrderBy(Function(T) T, StringComparer.Ordinal).ToArray()
     End Function
@@ -38,8 +46,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub Step2ListsKeysAndFilesNamedLikeTheProgramAndSkipEndsTheDriveScan()
-        Seed(Registry.LocalMachine, "Software\ZqVendor\ZqLeft", "Path", "x")
-        Seed(Registry.LocalMachine, "Software\ZqVendor\ZqOther")
+        SeedVendor("ZqLeft", "ZqOther")
         Dim Data As String = Directory.CreateDirectory(Path.Combine(Folder, "Zq Left data")).FullName
         File.WriteAllText(Path.Combine(Data, "readme"), "")
         File.WriteAllText(Path.Combine(Folder, "zq left 2.log"), "")
@@ -58,7 +65,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub Step3UnregisteredShowsTheLeftoversAndRemovesNothing()
-        Seed(Registry.LocalMachine, "Software\ZqVendor\ZqLeft")
+        SeedVendor("ZqLeft")
         Dim Log As String = Path.Combine(Folder, "zq left 2.log")
         File.WriteAllText(Log, "")
         Dim Wizard As Cleanse.wizard = WizardFor("/bin/true")
@@ -80,7 +87,7 @@ Public Class WizardTests
     <Fact>
     Public Sub Step3RegisteredRemovesTheCheckedKeysAndFilesAfterYesAndFinishes()
         Main.Registered = True
-        Seed(Registry.LocalMachine, "Software\ZqVendor\ZqLeft")
+        SeedVendor("ZqLeft")
         Dim Data As String = Directory.CreateDirectory(Path.Combine(Folder, "Zq Left data")).FullName
         Dim Log As String = Path.Combine(Folder, "zq left 2.log")
         Dim Keep As String = Path.Combine(Folder, "zq left keep.log")
