@@ -263,12 +263,12 @@ Partial Class frmMain
         '
         'ColumnHeader4
         '
-        Me.ColumnHeader4.Text = "Help link"
+        Me.ColumnHeader4.Text = "Update Info"
         Me.ColumnHeader4.Width = 200
         '
         'ColumnHeader5
         '
-        Me.ColumnHeader5.Text = "Update Info"
+        Me.ColumnHeader5.Text = "Help link"
         Me.ColumnHeader5.Width = 200
         '
         'ColumnHeader6

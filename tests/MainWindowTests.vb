@@ -113,9 +113,14 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ViewAndPanelAreSavedOnCloseAndRestoredAtTheNextStart()
+        Seed(Registry.CurrentUser, Uninstall & "ZqLinks", "DisplayName", "Zq Links", "UninstallString", "/bin/true",
+             "HelpLink", "http://localhost/help", "URLUpdateInfo", "http://localhost/update")
         OpenMain()
         Main.DetailsToolStripMenuItem1.PerformClick()
         Assert.Equal(View.Details, Main.lvwPathFiles.View)
+        Dim Columns As List(Of String) = Main.lvwPathFiles.Columns.Cast(Of ColumnHeader).Select(Function(C) C.Text).ToList()
+        Assert.Equal("http://localhost/help", ListItem("Zq Links").SubItems(Columns.IndexOf("Help link")).Text)
+        Assert.Equal("http://localhost/update", ListItem("Zq Links").SubItems(Columns.IndexOf("Update Info")).Text)
         Main.ShowSidePanelToolStripMenuItem.PerformClick()
         Assert.True(Main.SplitContainer1.Panel2Collapsed)
         Main.ShowSidePanelToolStripMenuItem1.PerformClick()
