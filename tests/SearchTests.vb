@@ -10,6 +10,7 @@ Public Class SearchTests
         File.WriteAllText(Other, "")
         Forms.search.Show()
         Dim Search As Cleanse.search = Forms.search
+        Assert.Equal(New System.Drawing.Size(32, 32), Search.PictureBox1.Size)
         Search.Filetxt.Text = "zqFind"
         Search.Dirtxt.Text = Folder
 
