@@ -97,7 +97,8 @@ Public Class FileIcons
         Next
         With lst
             For lngCurItem = 0 To .Items.Count - 1
-                vExts = Split(LCase(.Items.Item(lngCurItem)), ",")
+                ' Only the first comma ends the extension; a file name may hold commas of its own.
+                vExts = Split(LCase(.Items.Item(lngCurItem)), ",", 2)
                 ' Programs, icon files and shortcuts carry their own icons, so each of these files
                 ' gets its own entry instead of one per extension.
                 If vExts(0) = ".exe" _
@@ -157,6 +158,9 @@ Public Class FileIcons
         Dim lngIndex As Integer
         Dim lvi As ListViewItem
         With lvw
+            ' The lists of the previous call are released before this call's take their place.
+            If .LargeImageList IsNot Nothing Then .LargeImageList.Dispose()
+            If .SmallImageList IsNot Nothing Then .SmallImageList.Dispose()
             .LargeImageList = imlL
             .SmallImageList = imlS
             For Each lvi In .Items
@@ -164,8 +168,9 @@ Public Class FileIcons
                 If strExt = ".exe" Or
                 strExt = ".ico" Or
                 strExt = ".lnk" Then
-                    lngIndex = FileTypeImageIndex(lvi.Tag, "file")
-                    lvi.ImageIndex = lngIndex
+                    ' lngIndex is left to the last extension found, which the next item of that
+                    ' extension reuses.
+                    lvi.ImageIndex = FileTypeImageIndex(lvi.Tag, "file")
                 Else
                     ' Sorted items of the same extension reuse the index just found instead of
                     ' searching again.
@@ -197,7 +202,8 @@ Public Class FileIcons
                 End If
             Next lngCur
         ElseIf SearchType = "ext" Then
-            lngLow = LBound(FileTypes)
+            ' Skips the placeholder slot 0, whose empty extension would match a file that has none.
+            lngLow = LBound(FileTypes) + 1
             lngHigh = UBound(FileTypes)
             For lngCur = lngLow To lngHigh
                 If LCase(strSearch) = LCase(FileTypes(lngCur).Ext) Then
@@ -225,6 +231,10 @@ Public Class FileIcons
         ElseIf iSize = IconSize.Large Then
             phicon = SHGetFileInfo(Filename, 0&, phSfi, Runtime.InteropServices.Marshal.SizeOf(phSfi), SHGFI_ICON)
         End If
-        Return System.Drawing.Icon.FromHandle(phSfi.hIcon)
+        ' A file the shell has no icon for gets the generic program icon. Otherwise the icon is
+        ' copied and the shell's handle destroyed.
+        If phSfi.hIcon = IntPtr.Zero Then Return SystemIcons.Application
+        GetIcon = System.Drawing.Icon.FromHandle(phSfi.hIcon).Clone()
+        frmMain.IconHandler.DestroyIcon(phSfi.hIcon)
     End Function
 End Class

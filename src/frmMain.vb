@@ -25,12 +25,12 @@ Partial Public Class frmMain
 
         Public ExtArray As ArrayList
 
-        <System.Runtime.InteropServices.DllImport("shell32.dll", EntryPoint:="ExtractIcon", CallingConvention:=System.Runtime.InteropServices.CallingConvention.Cdecl)> _
+        <System.Runtime.InteropServices.DllImport("shell32.dll", EntryPoint:="ExtractIcon", CallingConvention:=System.Runtime.InteropServices.CallingConvention.StdCall)> _
         Private Shared Function ExtractIcon(ByVal hIcon As IntPtr, ByVal lpszExeFileName As String, ByVal nIconIndex As Integer) As IntPtr
         End Function
 
-        <System.Runtime.InteropServices.DllImport("user32", EntryPoint:="DestroyIcon", CallingConvention:=System.Runtime.InteropServices.CallingConvention.Cdecl)> _
-        Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+        <System.Runtime.InteropServices.DllImport("user32", EntryPoint:="DestroyIcon", CallingConvention:=System.Runtime.InteropServices.CallingConvention.StdCall)> _
+        Friend Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
         End Function
 
         Public Sub New()
@@ -211,15 +211,16 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Cuts an icon-path value down to a bare file path, dropping any ",index" suffix and one
-    ''' leading character such as a quote. The match is case-sensitive, so ".EXE" is not found and
-    ''' the ".ico" branch is taken instead. Example: "C:\Prog\app.exe,0" has length 17 and ".exe" at
-    ''' position 12, so len2 = 5, Left = 2, and the first 15 characters "C:\Prog\app.exe" remain.
+    ''' leading character such as a quote. The match ignores case; a value with neither extension,
+    ''' such as a DLL's, is cut at its first comma. Example: "C:\Prog\app.exe,0" has length 17 and
+    ''' ".exe" at position 12, so len2 = 5, Left = 2, and the first 15 characters "C:\Prog\app.exe"
+    ''' remain.
     ''' </summary>
     Public Function Stripper(ByVal FilePath As String) As String
         Dim find, len2, Lenghty, findexe, Taken, Left As Object
         Lenghty = Len(FilePath)
-        find = InStr(FilePath, ".ico", CompareMethod.Binary)
-        findexe = InStr(FilePath, ".exe", CompareMethod.Binary)
+        find = InStr(FilePath, ".ico", CompareMethod.Text)
+        findexe = InStr(FilePath, ".exe", CompareMethod.Text)
         If (findexe) Then
             len2 = Lenghty - findexe
             If len2 = 3 Then
@@ -235,6 +236,8 @@ Partial Public Class frmMain
                 ' then loses its leading quote, giving C:\a.exe.
                 If InStr(Stripper, ":", CompareMethod.Binary) <> 2 Then Stripper = Stripper.Remove(0, 1)
             End If
+        ElseIf find = 0 Then
+            Stripper = Split(FilePath, ",")(0)
         Else
             len2 = Lenghty - find
             If len2 = 3 Then
@@ -296,8 +299,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Sub-item layout, which the MouseUp and delete handlers index into: 0 name, 1 icon path, 2
-    ''' strPath, 3 publisher, 4 URLUpdateInfo, 5 HelpLink, 6 uninstall string. Only keys with both
-    ''' DisplayName and UninstallString are listed.
+    ''' strPath (its Tag the hive), 3 publisher, 4 URLUpdateInfo, 5 HelpLink, 6 uninstall string.
+    ''' Only keys with both DisplayName and UninstallString are listed.
     ''' </summary>
     Public Sub FillListView(ByVal RegistrysKeys As String)
         Dim SetIcon As New FileIcons
@@ -343,6 +346,7 @@ Partial Public Class frmMain
                         lvi.SubItems.Add(Col)
                         Col = New ListViewItem.ListViewSubItem
                         Col.Text = (strPath)
+                        Col.Tag = RootKey
                         lvi.SubItems.Add(Col)
                         Col = New ListViewItem.ListViewSubItem
                         Col.Text = PublisherInfo
@@ -368,6 +372,7 @@ Partial Public Class frmMain
                         lvi.SubItems.Add(Col)
                         Col = New ListViewItem.ListViewSubItem
                         Col.Text = strPath
+                        Col.Tag = RootKey
                         lvi.SubItems.Add(Col)
                         Col = New ListViewItem.ListViewSubItem
                         Col.Text = PublisherInfo
@@ -393,6 +398,7 @@ Partial Public Class frmMain
                     lvi.SubItems.Add(Col)
                     Col = New ListViewItem.ListViewSubItem
                     Col.Text = strPath
+                    Col.Tag = RootKey
                     lvi.SubItems.Add(Col)
                     Col = New ListViewItem.ListViewSubItem
                     Col.Text = PublisherInfo
@@ -549,10 +555,12 @@ Partial Public Class frmMain
                 ToolStripMenuItem2.Enabled = True
             End If
             ' SelIndex comes from SelectedIndexChanged, and SubItems(2) holds the strPath that
-            ' FillListView stored for this entry.
+            ' FillListView stored for this entry, with the hive it was listed from as its Tag.
             If MsgBox(lvwPathFiles.Items(SelIndex).SubItems(2).Text & " will be removed from the registry  are you sure ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                DeleteKey(Registry.LocalMachine, lvwPathFiles.Items(SelIndex).SubItems(2).Text)
+                DeleteKey(lvwPathFiles.Items(SelIndex).SubItems(2).Tag, lvwPathFiles.Items(SelIndex).SubItems(2).Text)
                 lvwPathFiles.Items(SelIndex).Remove()
+                ' SelIndex still points at the removed item's place, so Delete waits for a new click.
+                lbDisplayName.Text = ""
             Else
 
             End If
@@ -571,8 +579,10 @@ Partial Public Class frmMain
                 ToolStripButton4.Enabled = True
             End If
             If MsgBox(lvwPathFiles.Items(SelIndex).SubItems(2).Text & " will be removed from the registry  are you sure ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                DeleteKey(Registry.LocalMachine, lvwPathFiles.Items(SelIndex).SubItems(2).Text)
+                DeleteKey(lvwPathFiles.Items(SelIndex).SubItems(2).Tag, lvwPathFiles.Items(SelIndex).SubItems(2).Text)
                 lvwPathFiles.Items(SelIndex).Remove()
+                ' SelIndex still points at the removed item's place, so Delete waits for a new click.
+                lbDisplayName.Text = ""
             Else
                 Dim q = Me.lvwPathFiles.Items.Find("dd", True)
             End If

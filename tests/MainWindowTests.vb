@@ -8,6 +8,11 @@ Public Class MainWindowTests
         Seed(Registry.CurrentUser, Uninstall & "ZqUserApp", "DisplayName", "Zq User App", "UninstallString", "/bin/true", "DisplayIcon", Icon)
         Seed(Registry.LocalMachine, Uninstall & "ZqMachineApp", "DisplayName", "Zq Machine App", "UninstallString", "/bin/true")
         Seed(Registry.LocalMachine, Uninstall & "ZqNoUninstall", "DisplayName", "Zq No Uninstall")
+        ' Two libraries of one type, listed on either side of the programs.
+        For Each Name As String In New String() {"A", "Z"}
+            File.WriteAllText(Path.Combine(Folder, Name & ".dll"), "")
+            Seed(Registry.CurrentUser, Uninstall & "ZqLib" & Name, "DisplayName", "Zq " & Name & " Lib", "UninstallString", "/bin/true", "DisplayIcon", Path.Combine(Folder, Name & ".dll"))
+        Next
 
         OpenMain()
 
@@ -16,6 +21,8 @@ Public Class MainWindowTests
         Assert.Single(Names, "Zq Machine App")
         Assert.DoesNotContain("Zq No Uninstall", Names)
         Assert.Equal(Icon, ListItem("Zq User App").SubItems(1).Text)
+        Assert.Equal(ListItem("Zq A Lib").ImageIndex, ListItem("Zq Z Lib").ImageIndex)
+        Assert.NotEqual(ListItem("Zq User App").ImageIndex, ListItem("Zq Z Lib").ImageIndex)
         For Each Item As ListViewItem In Main.lvwPathFiles.Items
             Assert.InRange(Item.ImageIndex, 0, Main.lvwPathFiles.LargeImageList.Images.Count - 1)
             Assert.InRange(Item.ImageIndex, 0, Main.lvwPathFiles.SmallImageList.Images.Count - 1)
@@ -163,23 +170,28 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub DeleteEntryRemovesTheKeyAfterYesAndKeepsItAfterNo()
-        Seed(Registry.LocalMachine, Uninstall & "ZqDelete", "DisplayName", "Zq Delete", "UninstallString", "/bin/true")
-        Seed(Registry.LocalMachine, Uninstall & "ZqKeep", "DisplayName", "Zq Keep", "UninstallString", "/bin/true")
+    Public Sub DeleteEntryRemovesTheKeyOfItsOwnHiveAfterYesAndKeepsItAfterNo()
+        Seed(Registry.CurrentUser, Uninstall & "ZqDelete", "DisplayName", "Zq Delete", "UninstallString", "/bin/true")
+        Seed(Registry.LocalMachine, Uninstall & "ZqDelete", "DisplayName", "Zq Keep", "UninstallString", "/bin/true")
         OpenMain()
 
         ClickProgram("Zq Delete")
         Answers.Enqueue(DialogResult.Yes)
         Main.ToolStripButton4.PerformClick()
+        ' A second Delete before a new click finds no program to remove.
+        Answers.Enqueue(DialogResult.Yes)
+        Main.ToolStripMenuItem2.PerformClick()
+        Assert.Single(Messages)
+        Answers.Clear()
         ClickProgram("Zq Keep")
         Answers.Enqueue(DialogResult.No)
         Main.ToolStripMenuItem2.PerformClick()
 
         Assert.Equal(2, Messages.Count)
         Assert.EndsWith("will be removed from the registry  are you sure ?", Messages(0))
-        Assert.False(KeyExists(Registry.LocalMachine, Uninstall & "ZqDelete"))
+        Assert.False(KeyExists(Registry.CurrentUser, Uninstall & "ZqDelete"))
         Assert.DoesNotContain("Zq Delete", ListedNames())
-        Assert.True(KeyExists(Registry.LocalMachine, Uninstall & "ZqKeep"))
+        Assert.True(KeyExists(Registry.LocalMachine, Uninstall & "ZqDelete"))
         Assert.Contains("Zq Keep", ListedNames())
         ' Unregistered, each Delete control disables itself after one use.
         Assert.False(Main.ToolStripButton4.Enabled Or Main.ToolStripMenuItem2.Enabled)
