@@ -8,10 +8,13 @@ Public Class search
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Search stays off while the search runs, since the file loop lets clicks through.
+        Button2.Enabled = False
         Searchlst.Items.Clear()
         StopSearch = False
         SearchDrive(Dirtxt.Text)
         Bar1.Enabled = True
+        Button2.Enabled = True
     End Sub
     Sub SearchDrive(ByVal Path As String)
         Dim Directories() As IO.DirectoryInfo
@@ -73,8 +76,7 @@ Public Class search
 
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-        Browser.ShowDialog()
-        Dirtxt.Text = Browser.SelectedPath
+        If Browser.ShowDialog() = DialogResult.OK Then Dirtxt.Text = Browser.SelectedPath
     End Sub
 
     Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
@@ -98,7 +100,7 @@ Public Class search
     End Sub
 
     Private Sub DeleteFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteFilesToolStripMenuItem.Click
-        Dim itemPath, dotPos, hm As Object
+        Dim itemPath As Object
         AnyChecked = False
         With Searchlst
             .BeginUpdate()
@@ -115,30 +117,21 @@ Public Class search
                 For Each li In .CheckedItems
                     If li.Checked Then
                         itemPath = li.Text
-                        dotPos = InStr(itemPath, ".")
-                        ' An entry counts as a file when a dot follows its first character and no
-                        ' "\" comes after that dot. For example, "C:\a\b.txt" gives 7, leaving
-                        ' "txt".
-                        If dotPos > 1 Then
-                            hm = itemPath.remove(0, dotPos)
-                            Dim tmp As Object
-                            tmp = InStr(hm, "\")
-                            If tmp = 0 Then
-                                MsgBox("f")
-                                IO.File.Delete(itemPath)
-                            End If
+                        ' The drive tells a file from a folder, whatever dots their names hold.
+                        If IO.File.Exists(itemPath) Then
+                            MsgBox("f")
+                            IO.File.Delete(itemPath)
                         End If
                     End If
                 Next
-                ' Folders are deleted after files, and only entries with no dot at all.
-                ' Directory.Delete here needs the folder to be empty.
+                ' Folders are deleted after files, each with what it still holds. A folder listed
+                ' under one already deleted is gone by its turn.
                 For Each li In .CheckedItems
                     If li.Checked Then
                         itemPath = li.Text
-                        dotPos = InStr(itemPath, ".")
-                        If dotPos < 1 Then
+                        If IO.Directory.Exists(itemPath) Then
                             MsgBox(itemPath)
-                            IO.Directory.Delete(itemPath)
+                            IO.Directory.Delete(itemPath, True)
                         End If
 
                     End If
