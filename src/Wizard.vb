@@ -251,8 +251,9 @@ Public Class wizard
             If FindCancel Then Exit Sub
             If ValidateString(strKeyList(I)) Then
                 Itm = LV.Items.Add(strKeyList(I), 2)
-                ' This column is the text that RemoveCheckedReg later passes to DeleteKey.
-                Itm.SubItems.Add(strPath & "\" & strParsedPath)
+                ' This column, the matched key's own path, is the text that RemoveCheckedReg later
+                ' passes to DeleteKey.
+                Itm.SubItems.Add(strPath & "\" & ModGen.AddBackSlash(strKeyList(I)))
                 Itm.EnsureVisible()
                 Itm.Checked = True
 
@@ -415,39 +416,28 @@ Public Class wizard
     Public Sub RemoveCheckedFiles()
         Dim i = 1
         Dim item
-        Dim Position
-        Dim SlashPOS
         On Error Resume Next
         With Fileslv
             .BeginUpdate()
             For Each lvItem As ListViewItem In .CheckedItems
                 If lvItem.Checked = True Then
                     item = lvItem.Text
-                    ' An entry counts as a file when it has a dot after its first character and no
-                    ' backslash after that dot. For example, "C:\App\run.exe" counts as a file,
-                    ' while "C:\App.Data\x" is handled by neither loop.
-                    Position = InStr(item, ".")
-                    If Position > 1 Then
-
-                        Dim xxx = item.remove(0, Position)
-                        SlashPOS = InStr(xxx, "\")
-                        If SlashPOS = 0 Then
-                            File.Delete(item)
-                        End If
+                    ' The drive tells a file from a folder, whatever dots their names hold.
+                    If File.Exists(item) Then
+                        File.Delete(item)
                     End If
                 End If
                 i += 1
             Next
 
-            ' Directories are deleted after files. Directory.Delete without the recursive flag
-            ' fails on a folder that still has contents, and On Error Resume Next then moves on.
+            ' Directories are deleted after files, each with what it still holds. A folder listed
+            ' under one already deleted is gone by its turn.
             i = 1
             For Each lvItem As ListViewItem In .CheckedItems
                 If lvItem.Checked = True Then
                     item = lvItem.Text
-                    Position = InStr(item, ".")
-                    If Position < 1 Then
-                        Directory.Delete(item)
+                    If Directory.Exists(item) Then
+                        Directory.Delete(item, True)
                     End If
                 End If
                 i += 1
@@ -562,8 +552,8 @@ Public Class wizard
 
     ''' <summary>
     ''' Cuts the name at the first digit found after the first character, and restarts the digit
-    ''' loop after each cut. For example, "App 10" becomes "App 1" and then "App ". A digit in the
-    ''' first position is never cut.
+    ''' loop after each cut. For example, "App 10" becomes "App 1" and then "App ", returned as
+    ''' "App" without the space. A digit in the first position is never cut.
     ''' </summary>
     Public Function Numbers(ByVal TextToTrim As String) As String
         Dim I
@@ -578,7 +568,7 @@ Public Class wizard
                 I = 0
             End If
         Next
-        Numbers = TextToTrim
+        Numbers = Trim(TextToTrim)
     End Function
 
 

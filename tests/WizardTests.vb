@@ -46,8 +46,8 @@ Public Class WizardTests
 
     <Fact>
     Public Sub Step2ListsKeysAndFilesNamedLikeTheProgramAndSkipEndsTheDriveScan()
-        SeedVendor("ZqLeft", "ZqOther")
-        Dim Data As String = Directory.CreateDirectory(Path.Combine(Folder, "Zq Left data")).FullName
+        SeedVendor("ZqLeft", "ZqOther", "ZqLeftUpdater")
+        Dim Data As String = Directory.CreateDirectory(Path.Combine(Folder, "Zq Left")).FullName
         File.WriteAllText(Path.Combine(Data, "readme"), "")
         File.WriteAllText(Path.Combine(Folder, "zq left 2.log"), "")
         File.WriteAllText(Path.Combine(Folder, "zq other.log"), "")
@@ -56,8 +56,8 @@ Public Class WizardTests
         RunScans(Wizard)
 
         Assert.True(Wizard.tick3.Visible And Wizard.cmdNext.Enabled)
-        Assert.Equal("Zq Left ", Wizard.Label4.Text)
-        Assert.Equal(New String() {"software\microsoft\windows\currentversion\uninstall\zqleft\", "software\zqvendor\zqleft\"},
+        Assert.Equal("Zq Left", Wizard.Label4.Text)
+        Assert.Equal(New String() {"software\microsoft\windows\currentversion\uninstall\zqleft\", "software\zqvendor\zqleft\", "software\zqvendor\zqleftupdater\"},
                      Listed(Wizard.LV, 1).Select(Function(L) L.ToLowerInvariant()).ToArray())
         Assert.Equal(New String() {Data, Path.Combine(Data, "readme"), Path.Combine(Folder, "zq left 2.log")}, Listed(Wizard.Fileslv, 0))
         Assert.All(Wizard.LV.Items.Cast(Of ListViewItem).Concat(Wizard.Fileslv.Items.Cast(Of ListViewItem)), Sub(I) Assert.True(I.Checked))
@@ -88,7 +88,9 @@ Public Class WizardTests
     Public Sub Step3RegisteredRemovesTheCheckedKeysAndFilesAfterYesAndFinishes()
         Main.Registered = True
         SeedVendor("ZqLeft")
-        Dim Data As String = Directory.CreateDirectory(Path.Combine(Folder, "Zq Left data")).FullName
+        ' A dotted folder holding a folder and a file without an extension.
+        Dim Data As String = Directory.CreateDirectory(Path.Combine(Folder, "Zq Left.d")).FullName
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(Data, "sub")).FullName, "run"), "")
         Dim Log As String = Path.Combine(Folder, "zq left 2.log")
         Dim Keep As String = Path.Combine(Folder, "zq left keep.log")
         File.WriteAllText(Log, "")
@@ -104,7 +106,7 @@ Public Class WizardTests
         Assert.Empty(Wizard.Fileslv.CheckedItems)
         Assert.Equal(2, Wizard.LV.CheckedItems.Count)
         Wizard.mnuSelectAll.PerformClick()
-        Assert.Equal(3, Wizard.Fileslv.CheckedItems.Count)
+        Assert.Equal(5, Wizard.Fileslv.CheckedItems.Count)
         Wizard.Fileslv.Items.Cast(Of ListViewItem).Single(Function(I) I.Text = Keep).Checked = False
 
         Answers.Enqueue(DialogResult.Yes)
