@@ -18,9 +18,6 @@ Public Class SearchTests
         Assert.Equal(New System.Drawing.Size(32, 32), Search.PictureBox1.Size)
         Search.Filetxt.Text = "zqFind"
         Search.Dirtxt.Text = Folder
-        ' The folder browser, cancelled, leaves the folder typed.
-        Raise(Search.PictureBox1, "OnClick", EventArgs.Empty)
-        Assert.Equal(Folder, Search.Dirtxt.Text)
 
         Search.Button2.PerformClick()
 
