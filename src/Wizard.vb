@@ -219,11 +219,9 @@ Public Class wizard
         Dim iLow As Integer, iHigh As Integer
         Dim strKeyList() As String
         Dim I As Integer
-        Dim strParsedPath As String, strFullPath As String
+        Dim strFullPath As String
 
         If mStartProg Then PB.Value = 0
-
-        strParsedPath = ModGen.AddBackSlash(HiveName)
 
         If strPath.Length > 0 Then
             strFullPath = ModGen.AddBackSlash(strPath)
@@ -253,7 +251,7 @@ Public Class wizard
                 Itm = LV.Items.Add(strKeyList(I), 2)
                 ' This column, the matched key's own path, is the text that RemoveCheckedReg later
                 ' passes to DeleteKey.
-                Itm.SubItems.Add(strPath & "\" & ModGen.AddBackSlash(strKeyList(I)))
+                Itm.SubItems.Add(strFullPath & ModGen.AddBackSlash(strKeyList(I)))
                 Itm.EnsureVisible()
                 Itm.Checked = True
 
