@@ -47,19 +47,19 @@ Public Class FileIcons
         Return GetIcon(Filename, ISize)
     End Function
     Public Sub GetFileIcons(ByVal strPath As String, ByRef lvwFiles As ListView)
-        Dim lngFileIcons As System.Windows.Forms.ImageList
-        Dim lngFileIconsLarge As System.Windows.Forms.ImageList
+        Dim imlFileIcons As System.Windows.Forms.ImageList
+        Dim imlFileIconsLarge As System.Windows.Forms.ImageList
         Dim lstDummy As New ListBox
         lstDummy.Sorted = True
         Dim lngCurItem As Long
         Dim lngTypes As Integer
         Dim strFilename As String
-        lngFileIcons = New System.Windows.Forms.ImageList
-        lngFileIconsLarge = New System.Windows.Forms.ImageList
-        lngFileIcons.ImageSize = New System.Drawing.Size(16, 16)
-        lngFileIconsLarge.ImageSize = New System.Drawing.Size(32, 32)
-        lngFileIcons.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
-        lngFileIconsLarge.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
+        imlFileIcons = New System.Windows.Forms.ImageList
+        imlFileIconsLarge = New System.Windows.Forms.ImageList
+        imlFileIcons.ImageSize = New System.Drawing.Size(16, 16)
+        imlFileIconsLarge.ImageSize = New System.Drawing.Size(32, 32)
+        imlFileIcons.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
+        imlFileIconsLarge.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
         GetUniqueFileTypes(frmMain.lvwPathFiles, lstDummy)
         lngTypes = UBound(FileTypes)
         ' An upper bound of 0 means only the placeholder slot exists.
@@ -68,15 +68,14 @@ Public Class FileIcons
         Else
             For lngCurItem = 1 To lngTypes
                 strFilename = FileTypes(lngCurItem).Filename
-                ' 2 is IconSize.Small and 1 is IconSize.Large; both lists get their images in the
-                ' same order, so one index serves both.
-                lngFileIcons.Images.Add(GetIcon(strFilename, 2))
-                lngFileIconsLarge.Images.Add(GetIcon(strFilename, 1))
+                ' Both lists get their images in the same order, so one index serves both.
+                imlFileIcons.Images.Add(GetIcon(strFilename, IconSize.Small))
+                imlFileIconsLarge.Images.Add(GetIcon(strFilename, IconSize.Large))
                 ' Images are added from index 0 while types start at 1, so type 1 maps to image 0,
                 ' type 2 to image 1.
                 FileTypes(lngCurItem).ImageIndex = lngCurItem - 1
             Next lngCurItem
-            ShowAllIcons(lvwFiles, lngFileIcons, lngFileIconsLarge)
+            ShowAllIcons(lvwFiles, imlFileIcons, imlFileIconsLarge)
         End If
     End Sub
     Private Sub GetUniqueFileTypes(ByRef lvw As ListView, ByRef lst As ListBox)
@@ -216,7 +215,6 @@ Public Class FileIcons
         FileTypeImageIndex = -1
     End Function
     Private Function GetIcon(ByVal Filename As String, ByVal iSize As IconSize) As Icon
-        Dim phicon As IntPtr
         Dim phSfi As New SHFileInfo()
         On Error Resume Next
         ' Any file whose name contains "java" is shown with the icon of cleanse.exe from the
@@ -227,9 +225,9 @@ Public Class FileIcons
         ' SHGFI_ICON makes the call fill hIcon; adding SHGFI_SMALLICON asks for the small size,
         ' and large is the default when no size flag is set.
         If iSize = IconSize.Small Then
-            phicon = SHGetFileInfo(Filename, 0&, phSfi, Runtime.InteropServices.Marshal.SizeOf(phSfi), SHGFI_SMALLICON Or SHGFI_ICON)
+            SHGetFileInfo(Filename, 0, phSfi, Runtime.InteropServices.Marshal.SizeOf(phSfi), SHGFI_SMALLICON Or SHGFI_ICON)
         ElseIf iSize = IconSize.Large Then
-            phicon = SHGetFileInfo(Filename, 0&, phSfi, Runtime.InteropServices.Marshal.SizeOf(phSfi), SHGFI_ICON)
+            SHGetFileInfo(Filename, 0, phSfi, Runtime.InteropServices.Marshal.SizeOf(phSfi), SHGFI_ICON)
         End If
         ' A file the shell has no icon for gets the generic program icon. Otherwise the icon is
         ' copied and the shell's handle destroyed.
