@@ -53,31 +53,31 @@ Public Class wizard
         ' "Entire registry" entry at index 0.
         If IsKey(Registry.ClassesRoot, "") Then
             cboHive.Items.Add("HKEY_CLASSES_ROOT")
-            HiveColl.Add(Registry.ClassesRoot, Nothing, Nothing, Nothing)
+            HiveColl.Add(Registry.ClassesRoot)
         End If
         If IsKey(Registry.CurrentUser, "") Then
             cboHive.Items.Add("HKEY_CURRENT_USER")
-            HiveColl.Add(Registry.CurrentUser, Nothing, Nothing, Nothing)
+            HiveColl.Add(Registry.CurrentUser)
         End If
         If IsKey(Registry.LocalMachine, "") Then
             cboHive.Items.Add("HKEY_LOCAL_MACHINE")
-            HiveColl.Add(Registry.LocalMachine, Nothing, Nothing, Nothing)
+            HiveColl.Add(Registry.LocalMachine)
         End If
         If IsKey(Registry.Users, "") Then
             cboHive.Items.Add("HKEY_USERS")
-            HiveColl.Add(Registry.Users, Nothing, Nothing, Nothing)
+            HiveColl.Add(Registry.Users)
         End If
         If IsKey(Registry.CurrentConfig, "") Then
             cboHive.Items.Add("HKEY_CURRENT_CONFIG")
-            HiveColl.Add(Registry.CurrentConfig, Nothing, Nothing, Nothing)
+            HiveColl.Add(Registry.CurrentConfig)
         End If
         If IsKey(Registry.DynData, "") Then
             cboHive.Items.Add("HKEY_DYNDATA")
-            HiveColl.Add(Registry.DynData, Nothing, Nothing, Nothing)
+            HiveColl.Add(Registry.DynData)
         End If
         If IsKey(Registry.PerformanceData, "") Then
             cboHive.Items.Add("HKEY_PERFORMANCE_DATA")
-            HiveColl.Add(Registry.PerformanceData, Nothing, Nothing, Nothing)
+            HiveColl.Add(Registry.PerformanceData)
         End If
         Picsun.Visible = False
         Picbun.Visible = True
@@ -122,7 +122,6 @@ Public Class wizard
             Picsclean.Visible = False
             Picbclean.Visible = True
 
-            StopSearch = False
             StopSearch = False
             PBar2.Visible = True
             cmdStopFile.Visible = True
@@ -277,14 +276,10 @@ Public Class wizard
     ''' so every key would match.
     ''' </summary>
     Private Function ValidateString(ByVal TestString As String) As Boolean
-        Dim tStr As CompareMethod
-        tStr = CompareMethod.Text
-        ValidateString = CBool(InStr(TestString, cboFind.Text, tStr))
+        ValidateString = CBool(InStr(TestString, cboFind.Text, CompareMethod.Text))
     End Function
 
     Private Function cmdSearch() As Boolean
-        Dim I As Integer
-
 
         ' Adds the search text to the drop-down list only if it is not already there.
         If cboFind.FindStringExact(cboFind.Text) < 0 Then
@@ -389,21 +384,17 @@ Public Class wizard
 
     Private Sub RemoveCheckedReg()
         ' cycle through the list view and remove checked items
-        Dim i = 0
         Dim lvItem As ListViewItem
-        Dim key
 
         Try
             With LV
                 .BeginUpdate()
                 For Each lvItem In .CheckedItems
                     If lvItem.Checked = True Then
-                        key = lvItem.SubItems(1).Text
                         ' The Location column text is used as a path under HKEY_LOCAL_MACHINE.
                         ' Changing how Search builds that column changes which keys are deleted.
-                        DeleteKey(Registry.LocalMachine, CStr(lvItem.SubItems(1).Text))
+                        DeleteKey(Registry.LocalMachine, lvItem.SubItems(1).Text)
                     End If
-                    i += 1
                 Next
                 .EndUpdate()
             End With
@@ -412,7 +403,6 @@ Public Class wizard
         End Try
     End Sub
     Public Sub RemoveCheckedFiles()
-        Dim i = 1
         Dim item
         On Error Resume Next
         With Fileslv
@@ -425,12 +415,10 @@ Public Class wizard
                         File.Delete(item)
                     End If
                 End If
-                i += 1
             Next
 
             ' Directories are deleted after files, each with what it still holds. A folder listed
             ' under one already deleted is gone by its turn.
-            i = 1
             For Each lvItem As ListViewItem In .CheckedItems
                 If lvItem.Checked = True Then
                     item = lvItem.Text
@@ -438,7 +426,6 @@ Public Class wizard
                         Directory.Delete(item, True)
                     End If
                 End If
-                i += 1
             Next
 
 
@@ -530,7 +517,18 @@ Public Class wizard
 
     End Sub
 
-    ' this is very tricky, but necessary.  'the problem wah that the list view control did not have a mouse up 'event so i was unable to change the reference variable 'whenever the user clicked on individual items.  'the regular index changed event would change the list view name for 'one click, but would resert to the last one clicked on after 'clicking on the text box.  i get around this by checking for both events.  '='the problem is that the item selected index changed event is fired before the right 'when the item is selected by the mouse down.  if the user alternately clicks between 'the two, the reference variable lags.  this corrects for the problem.  'from then on, if the list view is clicked then the variable for that list view name is set.
+    ' this is very tricky, but necessary.
+    ' the problem wah that the list view control did not have a mouse up
+    ' event so i was unable to change the reference variable
+    ' whenever the user clicked on individual items.
+    ' the regular index changed event would change the list view name for
+    ' one click, but would resert to the last one clicked on after
+    ' clicking on the text box.  i get around this by checking for both events.
+    '
+    ' the problem is that the item selected index changed event is fired before the right
+    ' when the item is selected by the mouse down.  if the user alternately clicks between
+    ' the two, the reference variable lags.  this corrects for the problem.
+    ' from then on, if the list view is clicked then the variable for that list view name is set.
 
     Private Sub LV_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LV.MouseUp
         CurList = LV
@@ -555,14 +553,11 @@ Public Class wizard
     ''' </summary>
     Public Function Numbers(ByVal TextToTrim As String) As String
         Dim I
-        Dim Str
         Dim Position
         For I = 0 To 9
             Position = InStr(TextToTrim, I)
             If Position > 1 Then
-                Str = InStr(TextToTrim, I) - 1
-                Str = TextToTrim.Remove(CInt(Str), Len(TextToTrim) - Str)
-                TextToTrim = Str
+                TextToTrim = TextToTrim.Remove(Position - 1)
                 I = 0
             End If
         Next
