@@ -4,7 +4,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
     Public temp As String
     Public KeysPath(256) As String
-    Public DisPlayName As String
+    Public DisplayName As String
     Public DisplayIcon As String
     Public UninstallString As String
     Public URLUpdateInfo As String
@@ -172,14 +172,14 @@ Partial Public Class frmMain
         Me.Hide()
     End Sub
 
-    Private Sub lvwPathFiles_MouseUp1(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lvwPathFiles.MouseUp
+    Private Sub lvwPathFiles_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lvwPathFiles.MouseUp
         Dim I As Integer
 
 
         ' GetItemAt returns Nothing over empty space. The resulting exception is the signal to
         ' hide the info labels and stop.
         Try
-            I = Me.lvwPathFiles.GetItemAt((e.X), (e.Y)).Index
+            I = Me.lvwPathFiles.GetItemAt(e.X, e.Y).Index
         Catch exmsg As Exception
             lbPublisher.Visible = False
             lbDisplayName.Visible = False
@@ -217,12 +217,12 @@ Partial Public Class frmMain
     ''' remain.
     ''' </summary>
     Public Function Stripper(ByVal FilePath As String) As String
-        Dim find, len2, Lenghty, findexe, Taken, Left As Object
-        Lenghty = Len(FilePath)
+        Dim find, len2, Length, findexe, Left As Object
+        Length = Len(FilePath)
         find = InStr(FilePath, ".ico", CompareMethod.Text)
         findexe = InStr(FilePath, ".exe", CompareMethod.Text)
         If (findexe) Then
-            len2 = Lenghty - findexe
+            len2 = Length - findexe
             If len2 = 3 Then
                 ' len2 = 3 means the value already ends in ".exe". The method then returns the
                 ' DisplayIcon field, not FilePath, so callers must set DisplayIcon to the same
@@ -230,7 +230,7 @@ Partial Public Class frmMain
                 Stripper = DisplayIcon
             Else
                 Left = len2 - 3
-                Stripper = FilePath.Substring(0, Lenghty - Left)
+                Stripper = FilePath.Substring(0, Length - Left)
                 ' A path that started with a quote has its drive colon at position 3, not 2. For
                 ' example, the quoted path "C:\a.exe" followed by ",0" is cut to 9 characters and
                 ' then loses its leading quote, giving C:\a.exe.
@@ -239,12 +239,12 @@ Partial Public Class frmMain
         ElseIf find = 0 Then
             Stripper = Split(FilePath, ",")(0)
         Else
-            len2 = Lenghty - find
+            len2 = Length - find
             If len2 = 3 Then
                 Stripper = DisplayIcon
             Else
                 Left = len2 - 3
-                Stripper = FilePath.Substring(0, Lenghty - Left)
+                Stripper = FilePath.Substring(0, Length - Left)
             End If
 
         End If
@@ -302,7 +302,7 @@ Partial Public Class frmMain
     ''' strPath (its Tag the hive), 3 publisher, 4 URLUpdateInfo, 5 HelpLink, 6 uninstall string.
     ''' Only keys with both DisplayName and UninstallString are listed.
     ''' </summary>
-    Public Sub FillListView(ByVal RegistrysKeys As String)
+    Public Sub FillListView(ByVal RegistryPath As String)
         Dim SetIcon As New FileIcons
         Dim i, CurKeyInt As Integer
         Dim lvi As ListViewItem
@@ -317,18 +317,17 @@ Partial Public Class frmMain
         ' CurKeyInt restarts at 0 on every call, so each call writes KeysPath from index 0 over
         ' the previous call's entries.
         CurKeyInt = 0
-        GetRootKeyAndPath(RegistrysKeys, RootKey, strPath)
+        GetRootKeyAndPath(RegistryPath, RootKey, strPath)
         ColValues = GetAllKeys(RootKey, strPath)
         For i = 0 To ColValues.GetUpperBound(0)
-            GetRootKeyAndPath(RegistrysKeys & ColValues(i), RootKey, strPath)
+            GetRootKeyAndPath(RegistryPath & ColValues(i), RootKey, strPath)
             DisplayIcon = GetSettingString(RootKey, strPath, "DisplayIcon", False)
-            DisPlayName = GetSettingString(RootKey, strPath, "DisplayName", False)
+            DisplayName = GetSettingString(RootKey, strPath, "DisplayName", False)
             UninstallString = GetSettingString(RootKey, strPath, "UninstallString", False)
             URLUpdateInfo = GetSettingString(RootKey, strPath, "URLUpdateInfo", False)
             PublisherInfo = GetSettingString(RootKey, strPath, "Publisher", False)
             HelpLink = GetSettingString(RootKey, strPath, "HelpLink", False)
-            UninstallString = GetSettingString(RootKey, strPath, "UninstallString", False)
-            If UninstallString <> "" And DisPlayName <> "" Then
+            If UninstallString <> "" And DisplayName <> "" Then
                 ' KeysPath starts with 257 slots (0 to 256). It grows by 256 past the current
                 ' index whenever it is full, e.g. index 257 resizes it to 0 to 513.
                 If CurKeyInt > KeysPath.GetUpperBound(0) Then ReDim Preserve KeysPath(CurKeyInt + 256)
@@ -339,13 +338,13 @@ Partial Public Class frmMain
                     ' AppPath is shown instead, both in the Tag and in sub-item 1.
                     If File.Exists(DisplayIcon) Then
 
-                        lvi = Me.lvwPathFiles.Items.Add(DisPlayName)
+                        lvi = Me.lvwPathFiles.Items.Add(DisplayName)
                         lvi.Tag = DisplayIcon
                         Col = New ListViewItem.ListViewSubItem
                         Col.Text = DisplayIcon
                         lvi.SubItems.Add(Col)
                         Col = New ListViewItem.ListViewSubItem
-                        Col.Text = (strPath)
+                        Col.Text = strPath
                         Col.Tag = RootKey
                         lvi.SubItems.Add(Col)
                         Col = New ListViewItem.ListViewSubItem
@@ -365,7 +364,7 @@ Partial Public Class frmMain
                     Else
                         DisplayIcon = AppPath & "\cleanse.exe"
 
-                        lvi = Me.lvwPathFiles.Items.Add(DisPlayName)
+                        lvi = Me.lvwPathFiles.Items.Add(DisplayName)
                         lvi.Tag = AppPath & "\cleanse.exe"
                         Col = New ListViewItem.ListViewSubItem
                         Col.Text = DisplayIcon
@@ -391,7 +390,7 @@ Partial Public Class frmMain
                 Else
                     KeysPath(CurKeyInt) = strPath
                     DisplayIcon = AppPath & "\cleanse.exe"
-                    lvi = Me.lvwPathFiles.Items.Add(DisPlayName)
+                    lvi = Me.lvwPathFiles.Items.Add(DisplayName)
                     lvi.Tag = AppPath & "\cleanse.exe"
                     Col = New ListViewItem.ListViewSubItem
                     Col.Text = DisplayIcon
@@ -584,7 +583,7 @@ Partial Public Class frmMain
                 ' SelIndex still points at the removed item's place, so Delete waits for a new click.
                 lbDisplayName.Text = ""
             Else
-                Dim q = Me.lvwPathFiles.Items.Find("dd", True)
+
             End If
 
 
