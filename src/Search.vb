@@ -22,7 +22,7 @@ Public Class search
         Dim Dirs As IO.DirectoryInfo
         Dim SearchFile As IO.FileInfo
         Dim lvitem As ListViewItem
-        Dim tmp As Integer
+        Dim Position As Integer
         ' Any exception, such as access denied, drops the rest of this folder only. The caller's
         ' loop goes on with its next sibling.
         Try
@@ -36,8 +36,8 @@ Public Class search
                 If StopSearch Then Exit Sub
                 ' Both sides are lowercased, so matching ignores case. An empty search text makes
                 ' InStr return 1, so every entry is listed.
-                tmp = InStr(1, LCase(Dirs.FullName), LCase(Filetxt.Text), objType)
-                If tmp Then
+                Position = InStr(1, LCase(Dirs.FullName), LCase(Filetxt.Text), objType)
+                If Position Then
                     lvitem = Searchlst.Items.Add(Dirs.FullName)
                     lvitem.Checked = True
                 End If
@@ -49,8 +49,8 @@ Public Class search
 
             For Each SearchFile In Files
                 If StopSearch Then Exit Sub
-                tmp = InStr(1, LCase(SearchFile.FullName), LCase(Filetxt.Text), objType)
-                If tmp Then
+                Position = InStr(1, LCase(SearchFile.FullName), LCase(Filetxt.Text), objType)
+                If Position Then
                     lvitem = Searchlst.Items.Add(SearchFile.FullName)
                     lvitem.Checked = True
                 End If
